@@ -1,0 +1,25 @@
+Public Class MainForm
+
+    Sub New()
+
+        ' This call is required by the designer.
+        InitializeComponent()
+
+        ' Add any initialization after the InitializeComponent() call.
+    End Sub
+
+    Private Sub OnLoad(sender As Object, e As EventArgs) Handles Me.Load
+
+        Dim title As String = "Зарегистрированные пользователи"
+
+        ' GetPersons returns a filled List, so the grid keeps its rows after the connector is
+        ' disposed.
+        Using dbc As New AddressBookData
+
+            dgData.DataSource = dbc.GetPersons()
+
+        End Using
+
+    End Sub
+
+End Class

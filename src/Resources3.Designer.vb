@@ -1,0 +1,96 @@
+Option Strict On
+Option Explicit On
+
+Imports System
+
+
+'''<summary>
+'''  A strongly-typed resource class, for looking up localized strings, etc.
+'''</summary>
+<Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "16.0.0.0"),  _
+ Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+ Global.Microsoft.VisualBasic.HideModuleNameAttribute()>  _
+Friend Module Resources3
+
+    Private resourceMan As Global.System.Resources.ResourceManager
+
+    Private resourceCulture As Global.System.Globalization.CultureInfo
+
+    '''<summary>
+    '''  Returns the cached ResourceManager instance used by this class.
+    '''</summary>
+    <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
+    Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+        Get
+            If Object.ReferenceEquals(resourceMan, Nothing) Then
+                Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("MyAddressBook2.Resources", GetType(Resources3).Assembly)
+                resourceMan = temp
+            End If
+            Return resourceMan
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Overrides the current thread's CurrentUICulture property for all
+    '''  resource lookups using this strongly typed resource class.
+    '''</summary>
+    <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
+    Friend Property Culture() As Global.System.Globalization.CultureInfo
+        Get
+            Return resourceCulture
+        End Get
+        Set
+            resourceCulture = value
+        End Set
+    End Property
+
+    '''<summary>
+    '''  Looks up a localized resource of type System.Drawing.Bitmap.
+    '''</summary>
+    Friend Function GetDeleteImage() As System.Drawing.Bitmap
+        Dim obj As Object = ResourceManager.GetObject("delete", resourceCulture)
+        Return CType(obj,System.Drawing.Bitmap)
+    End Function
+
+    '''<summary>
+    '''  Looks up a localized resource of type System.Drawing.Bitmap.
+    '''</summary>
+    Friend Function GetSearchImage() As System.Drawing.Bitmap
+        Dim obj As Object = ResourceManager.GetObject("search", resourceCulture)
+        Return CType(obj,System.Drawing.Bitmap)
+    End Function
+
+    '''<summary>
+    '''  Looks up a localized resource of type System.Drawing.Bitmap.
+    '''</summary>
+    Friend Function GetAddImage() As System.Drawing.Bitmap
+        Dim obj As Object = ResourceManager.GetObject("add", resourceCulture)
+        Return CType(obj,System.Drawing.Bitmap)
+    End Function
+
+    '''<summary>
+    '''  Looks up a localized resource of type System.Drawing.Bitmap.
+    '''</summary>
+    Friend ReadOnly Property RefreshImage() As System.Drawing.Bitmap
+        Get
+            Dim obj As Object = ResourceManager.GetObject("Address-Book-icon__1_", resourceCulture)
+            Return CType(obj,System.Drawing.Bitmap)
+        End Get
+    End Property
+
+    '''<summary>
+    '''  Looks up a localized resource of type System.Drawing.Bitmap.
+    '''</summary>
+    Friend Function GetEditImage() As System.Drawing.Bitmap
+        Dim obj As Object = ResourceManager.GetObject("edit", resourceCulture)
+        Return CType(obj,System.Drawing.Bitmap)
+    End Function
+
+    '''<summary>
+    '''  Looks up a localized resource of type System.Drawing.Bitmap.
+    '''</summary>
+    Friend Function GetSaveImage() As System.Drawing.Bitmap
+        Dim obj As Object = ResourceManager.GetObject("saveButton", resourceCulture)
+        Return CType(obj,System.Drawing.Bitmap)
+    End Function
+End Module
