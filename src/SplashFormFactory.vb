@@ -1,0 +1,2 @@
+Public Class SplashFormFactory
+End Class
