@@ -1,6 +1,10 @@
 Partial Public Class AddressBookData
     Inherits DatabaseAccessBase
 
+    Public Sub New()
+        MyBase.New(My.Settings.AddressBookConnectionString)
+    End Sub
+
     Public Function GetAddresses() As List(Of Address)
 
         Dim sql As String = "select c.firstName, c.lastName from Contacts c order by c.lastName, c.firstName"

@@ -18,7 +18,9 @@ Public MustInherit Class DatabaseAccessBase
 
     'constructor de la clase
     Public Sub New(ByVal cadena As String)
+        db = Npgsql.NpgsqlFactory.Instance
         Connection = db.CreateConnection()
+        Connection.ConnectionString = cadena
         Connection.Open()
     End Sub
 

@@ -42,6 +42,16 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.ConnectionString),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Host=localhost;Database=addressbook;Username=addressbook;Password=addressbook")>  _
+        Public ReadOnly Property AddressBookConnectionString() As String
+            Get
+                Return CType(Me("AddressBookConnectionString"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

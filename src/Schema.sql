@@ -1,0 +1,9 @@
+create table Contacts (
+    firstName varchar(100) not null,
+    lastName varchar(100) not null
+);
+
+create table States (
+    Id varchar(50) not null primary key,
+    Name smallint
+);
