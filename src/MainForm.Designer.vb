@@ -25,6 +25,7 @@ Partial Class MainForm
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MainForm))
         Me.lblState = New System.Windows.Forms.Label()
         Me.dgData = New System.Windows.Forms.DataGridView()
+        Me.btnBooks = New System.Windows.Forms.Button()
         CType(Me.dgData, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -36,7 +37,7 @@ Partial Class MainForm
         Me.lblState.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.lblState.Location = New System.Drawing.Point(12, 377)
         Me.lblState.Name = "lblState"
-        Me.lblState.Size = New System.Drawing.Size(681, 22)
+        Me.lblState.Size = New System.Drawing.Size(560, 22)
         Me.lblState.TabIndex = 0
         '
         'dgData
@@ -47,11 +48,21 @@ Partial Class MainForm
         Me.dgData.Size = New System.Drawing.Size(693, 374)
         Me.dgData.TabIndex = 1
         '
+        'btnBooks
+        '
+        Me.btnBooks.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnBooks.Location = New System.Drawing.Point(580, 375)
+        Me.btnBooks.Name = "btnBooks"
+        Me.btnBooks.Size = New System.Drawing.Size(113, 28)
+        Me.btnBooks.TabIndex = 2
+        Me.btnBooks.Text = "Рекомендации"
+        '
         'MainForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(9.0!, 18.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(705, 409)
+        Me.Controls.Add(Me.btnBooks)
         Me.Controls.Add(Me.dgData)
         Me.Controls.Add(Me.lblState)
         Me.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -67,4 +78,5 @@ Partial Class MainForm
     End Sub
     Friend WithEvents lblState As System.Windows.Forms.Label
     Friend WithEvents dgData As System.Windows.Forms.DataGridView
+    Friend WithEvents btnBooks As System.Windows.Forms.Button
 End Class

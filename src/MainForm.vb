@@ -22,4 +22,8 @@ Public Class MainForm
 
     End Sub
 
+    Private Sub btnBooks_Click(sender As Object, e As EventArgs) Handles btnBooks.Click
+        BookRecForm.Show()
+    End Sub
+
 End Class

@@ -1,0 +1,29 @@
+Public Class BookRecForm
+
+    Private Sub BookRecForm_Load(sender As Object, e As EventArgs) Handles Me.Load
+
+        People.LoadEntries()
+        Matrix.LoadMatrix()
+
+        ' Each reader takes two list lines, title then scores, so list index 2k is row k.
+        For Each row As MatrixRow In Matrix.Rows
+            If row.Title Is Nothing Then Exit For
+            lstReaders.Items.Add(row.Title)
+            lstReaders.Items.Add(String.Join(" ", row.Scores))
+        Next
+
+    End Sub
+
+    Private Sub btnDisplayRecommendations_Click(sender As Object, e As EventArgs) Handles btnDisplayRecommendations.Click
+        Engine.DisplayRecommendations()
+    End Sub
+
+    Private Sub btnBookSimilarity_Click(sender As Object, e As EventArgs) Handles btnBookSimilarity.Click
+        Engine.BookSimilarity()
+    End Sub
+
+    Private Sub btnComputeScores_Click(sender As Object, e As EventArgs) Handles btnComputeScores.Click
+        Engine.ComputeScores()
+    End Sub
+
+End Class
