@@ -10,7 +10,7 @@ if ! dpkg -s $packages >/dev/null 2>&1; then
     DEBIAN_FRONTEND=noninteractive apt-get install -y -q $packages
 fi
 pg_ctlcluster 15 main status >/dev/null || pg_ctlcluster 15 main start
-query() { su postgres -c "psql -tAc \"$1\""; }
+query() { su postgres -c "psql -qtAc \"$1\""; }
 if [ -z "$(query "select 1 from pg_roles where rolname = 'addressbook'")" ]; then
     query "create role addressbook login password 'addressbook'"
 fi
