@@ -4,6 +4,11 @@ Public Class BookRecForm
 
         People.LoadEntries()
         Matrix.LoadMatrix()
+        ListReaders()
+
+    End Sub
+
+    Friend Sub ListReaders()
 
         ' Each reader takes two list lines, title then scores, so list index 2k is row k.
         For Each row As MatrixRow In Matrix.Rows
