@@ -25,11 +25,11 @@ Partial Public Class AddressBookData
         ' The query has no ORDER BY, so rows arrive in whatever order the database returns.
         Return QueryList(Of Person)(sql, Function(rdr)
                                              Dim item As New Person With {
-                                                 .Name = rdr.GetString(0)
+                                                 .Name = rdr.GetString(1)
                                              }
-                                             ' Column 1 is read through the Int16 helper with 99
+                                             ' Column 0 is read through the Int16 helper with 99
                                              ' as its default argument.
-                                             item.SetAge(DataReaderExtensions.ReadInt16OrDefault(rdr, 1, 99))
+                                             item.SetAge(DataReaderExtensions.ReadInt16OrDefault(rdr, 0, 99))
                                              Return item
                                          End Function)
     End Function

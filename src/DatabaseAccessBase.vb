@@ -40,6 +40,7 @@ Public MustInherit Class DatabaseAccessBase
                 'run the function to cast to T, add it to the list, also
                 list.Add(map.Invoke(dataReader))
             End While
+            dataReader.Close()
         End Using
 
         Return list

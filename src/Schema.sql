@@ -4,6 +4,6 @@ create table Contacts (
 );
 
 create table States (
-    Id varchar(50) not null,
-    Name smallint
+    Id smallint,
+    Name varchar(50) not null
 );

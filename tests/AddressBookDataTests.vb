@@ -18,7 +18,7 @@ Public Class AddressBookDataTests
 
     <Fact>
     Public Sub MainFormShowsTheStatesRows()
-        Execute("insert into States (Id, Name) values (@p0, @p1), (@p2, @p3)", "test-a", 30S, "test-b", 12S)
+        Execute("insert into States (Id, Name) values (@p0, @p1), (@p2, @p3)", 30S, "test-a", 12S, "test-b")
         Try
             Using form As New Global.AddressBook.MainForm
                 form.Show()
@@ -27,13 +27,13 @@ Public Class AddressBookDataTests
                 Assert.Contains("test-b", names)
             End Using
         Finally
-            Execute("delete from States where Id in (@p0, @p1)", "test-a", "test-b")
+            Execute("delete from States where Name in (@p0, @p1)", "test-a", "test-b")
         End Try
     End Sub
 
     <Fact>
-    Public Sub GetPersonsReadsTheAgeOr99ForANullName()
-        Execute("insert into States (Id, Name) values (@p0, @p1), (@p2, @p3)", "test-age", 30S, "test-null", Nothing)
+    Public Sub GetPersonsReadsTheNameAndTheAgeOr99ForANullId()
+        Execute("insert into States (Id, Name) values (@p0, @p1), (@p2, @p3)", 30S, "test-age", Nothing, "test-null")
         Try
             Using data As New Global.AddressBook.AddressBookData
                 Dim persons = data.GetPersons()
@@ -41,15 +41,16 @@ Public Class AddressBookDataTests
                 Assert.Equal(99, persons.Single(Function(p) p.Name = "test-null").GetAge())
             End Using
         Finally
-            Execute("delete from States where Id in (@p0, @p1)", "test-age", "test-null")
+            Execute("delete from States where Name in (@p0, @p1)", "test-age", "test-null")
         End Try
     End Sub
 
     <Fact>
-    Public Sub GetAddressesMapsContactsInTheQuerysOrder()
+    Public Sub GetAddressesMapsContactsInTheQuerysOrderAfterAnotherQuery()
         Execute("insert into Contacts (firstName, lastName) values (@p0, @p1), (@p2, @p1), (@p3, @p4)", "Zed", "TestB", "Amy", "Bob", "TestA")
         Try
             Using data As New Global.AddressBook.AddressBookData
+                data.GetPersons()
                 Dim found = data.GetAddresses().Where(Function(a) a.GetCity().StartsWith("Test")).Select(Function(a) a.GetStreet() & " " & a.GetCity())
                 Assert.Equal({"Bob TestA", "Amy TestB", "Zed TestB"}, found)
             End Using
