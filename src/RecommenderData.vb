@@ -109,9 +109,8 @@ Module RecommenderData
             BookRecForm.lblScore.Text = ""
             Dim BookDeser(55) As RankedBook
             Dim Intr As Integer
-            ' The / operator yields a Double and the Integer assignment rounds half to even, so
-            ' list index 4 gives row 2, index 5 gives row 2, and index 7 gives row 4.
-            Intr = (BookRecForm.lstReaders.SelectedIndex - BookRecForm.lstReaders.SelectedIndex / 2)
+            ' Each reader takes two list lines, so list indexes 2k and 2k + 1 give row k.
+            Intr = BookRecForm.lstReaders.SelectedIndex \ 2
             BookRecForm.lblName.Text = Matrix.Rows(Intr).Title
             BookRecForm.lstRecPerson.Items.Clear()
             BookRecForm.Label2.Visible = False
@@ -181,7 +180,7 @@ Module RecommenderData
             BookRecForm.Label2.Visible = True
             BookRecForm.lstRecPerson.Items.Clear()
             BookCounter = 0
-            Intr = (BookRecForm.lstReaders.SelectedIndex - BookRecForm.lstReaders.SelectedIndex / 2)
+            Intr = BookRecForm.lstReaders.SelectedIndex \ 2
             BookRecForm.lblName.Text = Matrix.Rows(Intr).Title
 
             For ColumnIndex = 0 To 85
@@ -251,6 +250,8 @@ Module RecommenderData
             Dim ReaderSim(85) As Integer
             Dim BookScore(85) As Integer
 
+            BookRecForm.lstRecPerson.Items.Clear()
+            Reader = BookRecForm.lstReaders.SelectedIndex \ 2
             For ColumnIndex = 0 To 85
                 ReaderSim(ColumnIndex) = 0
                 For RowIndex = 0 To 54
@@ -268,7 +269,7 @@ Module RecommenderData
             Next RowIndex
 
             For RowIndex = 0 To 54
-                If Matrix.Rows(BookRecForm.lstReaders.SelectedIndex - 1).Scores(RowIndex) = 0 And BookScore(RowIndex) > 2000 Then
+                If Matrix.Rows(Reader).Scores(RowIndex) = 0 And BookScore(RowIndex) > 2000 Then
                     BookRecForm.lstRecPerson.Items.Add(People.Entries(RowIndex).Name)
                 End If
             Next RowIndex

@@ -32,7 +32,8 @@ Public Class RecommenderTests
     <Fact>
     Public Sub BookSimilarityListsTheFivesOfTheMostSimilarReader()
         Using form = FormWithRatings({}, {5, 3}, {5, 1, 5, 5}, {1, 0, 0, 0, 5})
-            form.lstReaders.SelectedIndex = 2
+            ' Index 3 is the score line of reader 1.
+            form.lstReaders.SelectedIndex = 3
             ' The first book listed has a cover due, and the covers' folder is a hidden string.
             Assert.Throws(Of NotSupportedException)(Sub() Engine.BookSimilarity())
             Assert.Equal("Reader 1", form.lblName.Text)
@@ -45,8 +46,9 @@ Public Class RecommenderTests
     Public Sub ComputeScoresListsUnreadBooksScoringOver2000()
         Dim reader = {5, 5, 5, 5}
         Dim other = {5, 5, 5, 5, 5, 1}
-        Using form = FormWithRatings(reader, other, other, other, other, other)
-            form.lstReaders.SelectedIndex = 1
+        Using form = FormWithRatings({}, {}, reader, other, other, other, other, other)
+            form.lstReaders.SelectedIndex = 4
+            Engine.ComputeScores()
             Engine.ComputeScores()
             Assert.Equal({"Book 4"}, form.lstRecPerson.Items.Cast(Of String))
         End Using
