@@ -10,7 +10,7 @@ Public Class BookRecForm
 
     Friend Sub ListReaders()
 
-        ' Each reader takes two list lines, title then scores, so list index 2k is row k.
+        ' Each reader takes two list lines, title then scores, so list indexes 2k and 2k + 1 are row k.
         For Each row As MatrixRow In Matrix.Rows
             If row.Title Is Nothing Then Exit For
             lstReaders.Items.Add(row.Title)
