@@ -8,7 +8,7 @@ Public Class MainForm
         ' Add any initialization after the InitializeComponent() call.
     End Sub
 
-    Private Sub OnLoad(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles Me.Load
 
         Dim title As String = "Зарегистрированные пользователи"
 
