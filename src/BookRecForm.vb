@@ -2,7 +2,7 @@ Public Class BookRecForm
 
     Private Sub BookRecForm_Load(sender As Object, e As EventArgs) Handles Me.Load
 
-        People.LoadEntries()
+        Books.LoadEntries()
         Matrix.LoadMatrix()
         ListReaders()
 

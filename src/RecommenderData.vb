@@ -5,7 +5,7 @@ Module RecommenderData
     ''' empty until then.
     ''' </summary>
     Public Matrix As MatrixLoader
-    Public People As PersonLoader
+    Public Books As BookLoader
     Public Engine As Recommender
 
     ''' <summary>
@@ -62,8 +62,8 @@ Module RecommenderData
         Public Scores() As Integer
     End Structure
 
-    Structure PersonLoader
-        Public Entries() As PersonEntry
+    Structure BookLoader
+        Public Entries() As BookEntry
 
         Public Sub LoadEntries()
             Dim I As Integer
@@ -94,7 +94,7 @@ Module RecommenderData
         End Sub
     End Structure
 
-    Structure PersonEntry
+    Structure BookEntry
         Public Name As String
         Public Code As String
 
@@ -107,11 +107,11 @@ Module RecommenderData
             Dim sum As Integer, count As Integer
 
             BookRecForm.lblScore.Text = ""
-            Dim BookDeser(55) As RankedBook
-            Dim Intr As Integer
+            Dim RankedBooks(55) As RankedBook
+            Dim Reader As Integer
             ' Each reader takes two list lines, so list indexes 2k and 2k + 1 give row k.
-            Intr = BookRecForm.lstReaders.SelectedIndex \ 2
-            BookRecForm.lblName.Text = Matrix.Rows(Intr).Title
+            Reader = BookRecForm.lstReaders.SelectedIndex \ 2
+            BookRecForm.lblName.Text = Matrix.Rows(Reader).Title
             BookRecForm.lstRecPerson.Items.Clear()
             BookRecForm.Label2.Visible = False
             BookRecForm.lblSimilar.Text = ResourceLookup.hWnPklmODr(2636)
@@ -127,10 +127,10 @@ Module RecommenderData
                         count = count + 1
                     End If
                 Next RowIndex
-                BookDeser(ColumnIndex).Similarity = sum / count
+                RankedBooks(ColumnIndex).AverageScore = sum / count
                 ' Book columns match the order of the entries in AuthorsInfo.TXT.
-                BookDeser(ColumnIndex).ImageName = People.Entries(ColumnIndex).Name
-                BookDeser(ColumnIndex).Index = ColumnIndex
+                RankedBooks(ColumnIndex).ImageName = Books.Entries(ColumnIndex).Name
+                RankedBooks(ColumnIndex).Index = ColumnIndex
                 sum = 0
                 count = 0
             Next ColumnIndex
@@ -141,19 +141,19 @@ Module RecommenderData
                 x = I + 1
                 For j = x To 54
 
-                    If BookDeser(I).Similarity > BookDeser(j).Similarity Then
+                    If RankedBooks(I).AverageScore > RankedBooks(j).AverageScore Then
                         Dim tmp As RankedBook
-                        tmp.Similarity = BookDeser(I).Similarity
-                        tmp.ImageName = BookDeser(I).ImageName
-                        tmp.Index = BookDeser(I).Index
+                        tmp.AverageScore = RankedBooks(I).AverageScore
+                        tmp.ImageName = RankedBooks(I).ImageName
+                        tmp.Index = RankedBooks(I).Index
 
-                        BookDeser(I).Similarity = BookDeser(j).Similarity
-                        BookDeser(I).ImageName = BookDeser(j).ImageName
-                        BookDeser(I).Index = BookDeser(j).Index
+                        RankedBooks(I).AverageScore = RankedBooks(j).AverageScore
+                        RankedBooks(I).ImageName = RankedBooks(j).ImageName
+                        RankedBooks(I).Index = RankedBooks(j).Index
 
-                        BookDeser(j).Similarity = tmp.Similarity
-                        BookDeser(j).ImageName = tmp.ImageName
-                        BookDeser(j).Index = tmp.Index
+                        RankedBooks(j).AverageScore = tmp.AverageScore
+                        RankedBooks(j).ImageName = tmp.ImageName
+                        RankedBooks(j).Index = tmp.Index
                     End If
                 Next j
             Next I
@@ -161,10 +161,10 @@ Module RecommenderData
             ' The sort is ascending, so this walks from the highest average down and shows only
             ' the first book the reader has not rated.
             For ColumnIndex = 54 To 0 Step -1
-                If Matrix.Rows(Intr).Scores(BookDeser(ColumnIndex).Index) = 0 Then
+                If Matrix.Rows(Reader).Scores(RankedBooks(ColumnIndex).Index) = 0 Then
 
-                    BookRecForm.lstRecPerson.Items.Add(BookDeser(ColumnIndex).ImageName)
-                    BookRecForm.Book1.Image = Image.FromFile(ResourceLookup.hWnPklmODr(5020) & BookDeser(ColumnIndex).ImageName & ".GIF")
+                    BookRecForm.lstRecPerson.Items.Add(RankedBooks(ColumnIndex).ImageName)
+                    BookRecForm.Book1.Image = Image.FromFile(ResourceLookup.hWnPklmODr(5020) & RankedBooks(ColumnIndex).ImageName & ".GIF")
                     Exit For
                 End If
             Next ColumnIndex
@@ -172,27 +172,27 @@ Module RecommenderData
         End Sub
 
         Public Sub BookSimilarity()
-            Dim Intr As Integer, sum As Integer
-            Dim BookSi(86) As Integer
+            Dim Reader As Integer, sum As Integer
+            Dim ReaderSim(86) As Integer
             Dim SimilarBooks(3) As String
             Dim MaxSum As Integer, BestReader As Integer, BookCounter As Integer
 
             BookRecForm.Label2.Visible = True
             BookRecForm.lstRecPerson.Items.Clear()
             BookCounter = 0
-            Intr = BookRecForm.lstReaders.SelectedIndex \ 2
-            BookRecForm.lblName.Text = Matrix.Rows(Intr).Title
+            Reader = BookRecForm.lstReaders.SelectedIndex \ 2
+            BookRecForm.lblName.Text = Matrix.Rows(Reader).Title
 
             For ColumnIndex = 0 To 85
                 For RowIndex = 0 To 54
                     ' The reader's own row scores 0, so the reader is never picked as their own
                     ' match. Scores 5,0,3 against 4,2,1 give 20+0+3=23.
-                    If Not ColumnIndex = Intr Then
-                        sum = sum + Matrix.Rows(Intr).Scores(RowIndex) * Matrix.Rows(ColumnIndex).Scores(RowIndex)
+                    If Not ColumnIndex = Reader Then
+                        sum = sum + Matrix.Rows(Reader).Scores(RowIndex) * Matrix.Rows(ColumnIndex).Scores(RowIndex)
                     Else
                         sum = 0
                     End If
-                    BookSi(ColumnIndex) = sum
+                    ReaderSim(ColumnIndex) = sum
                 Next RowIndex
                 sum = 0
             Next ColumnIndex
@@ -201,8 +201,8 @@ Module RecommenderData
             For ColumnIndex = 0 To 85
                 ' Strict > keeps the first of tied readers. If every product is 0, BestReader
                 ' stays 0.
-                If BookSi(ColumnIndex) > MaxSum Then
-                    MaxSum = BookSi(ColumnIndex)
+                If ReaderSim(ColumnIndex) > MaxSum Then
+                    MaxSum = ReaderSim(ColumnIndex)
                     BestReader = ColumnIndex
                 End If
             Next ColumnIndex
@@ -211,13 +211,13 @@ Module RecommenderData
 
             For ColumnIndex = 0 To 54
                 If Matrix.Rows(BestReader).Scores(ColumnIndex) = 5 Then
-                    If Matrix.Rows(Intr).Scores(ColumnIndex) = 0 Then
-                        BookRecForm.lstRecPerson.Items.Add(People.Entries(ColumnIndex).Name)
+                    If Matrix.Rows(Reader).Scores(ColumnIndex) = 0 Then
+                        BookRecForm.lstRecPerson.Items.Add(Books.Entries(ColumnIndex).Name)
                         BookCounter = BookCounter + 1
                         ' Every match goes to the list, but only the first three get covers, in
                         ' slots 1 to 3. Slot 0 is unused.
                         If BookCounter <= 3 And BookCounter > 0 Then
-                            SimilarBooks(BookCounter) = People.Entries(ColumnIndex).Name
+                            SimilarBooks(BookCounter) = Books.Entries(ColumnIndex).Name
                         End If
                     End If
                 End If
@@ -270,7 +270,7 @@ Module RecommenderData
 
             For RowIndex = 0 To 54
                 If Matrix.Rows(Reader).Scores(RowIndex) = 0 And BookScore(RowIndex) > 2000 Then
-                    BookRecForm.lstRecPerson.Items.Add(People.Entries(RowIndex).Name)
+                    BookRecForm.lstRecPerson.Items.Add(Books.Entries(RowIndex).Name)
                 End If
             Next RowIndex
         End Sub
@@ -279,7 +279,7 @@ Module RecommenderData
     Structure RankedBook
 
         Public ImageName As String
-        Public Similarity As Single
+        Public AverageScore As Single
         Public Index As Integer
 
     End Structure

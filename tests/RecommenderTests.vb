@@ -15,18 +15,18 @@ Public Class RecommenderTests
             If row < ratings.Length Then ratings(row).CopyTo(Matrix.Rows(row).Scores, 0)
         Next
         form.ListReaders()
-        ReDim People.Entries(55)
+        ReDim Books.Entries(55)
         For book = 0 To 55
-            People.Entries(book).Name = "Book " & book
+            Books.Entries(book).Name = "Book " & book
         Next
         Return form
     End Function
 
     <Fact>
     Public Sub LoadEntriesSplitsCodeAndName()
-        People.LoadEntries()
-        Assert.Equal("B1", People.Entries(0).Code)
-        Assert.Equal("Pride and Prejudice", People.Entries(0).Name)
+        Books.LoadEntries()
+        Assert.Equal("B1", Books.Entries(0).Code)
+        Assert.Equal("Pride and Prejudice", Books.Entries(0).Name)
     End Sub
 
     <Fact>
