@@ -137,9 +137,7 @@ Module RecommenderData
 
             '    Sorting
             For I = 0 To 53
-                Dim x As Integer
-                x = I + 1
-                For j = x To 54
+                For j = I + 1 To 54
 
                     If RankedBooks(I).AverageScore > RankedBooks(j).AverageScore Then
                         Dim tmp As RankedBook
