@@ -6,7 +6,7 @@ Imports System.Data.Common
 Public MustInherit Class DatabaseAccessBase
     Implements IDisposable
 
-    'ADO Connection element
+    'ADO provider factory: makes the connection and the commands
     Private Property db As DbProviderFactory
 
     Private Property splash As SplashFormFactory
