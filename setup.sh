@@ -9,7 +9,11 @@ if ! dpkg -s $packages >/dev/null 2>&1; then
     apt-get update -q
     DEBIAN_FRONTEND=noninteractive apt-get install -y -q $packages
 fi
-pg_ctlcluster 15 main status >/dev/null || pg_ctlcluster 15 main start
+# A server left from an earlier run may still be stopping, or gone and leave its pid file behind.
+for try in $(seq 30); do
+    pg_isready -q && break
+    pg_ctlcluster 15 main start || sleep 1
+done
 query() { su postgres -c "psql -qtAc \"$1\""; }
 if [ -z "$(query "select 1 from pg_roles where rolname = 'addressbook'")" ]; then
     query "create role addressbook login password 'addressbook'"
